@@ -615,13 +615,9 @@ L:
     End Sub
 
     Private Sub 编辑BToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 编辑BToolStripMenuItem.Click
-        FolderBrowserDialog1.SelectedPath = path3
-        If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then
-            path1 = FolderBrowserDialog1.SelectedPath
-        Else
-            MsgBox("已放弃打开项目，未读取到数据！")
-            Exit Sub
-        End If
+        Dim 文件夹 As String = 选择项目文件夹()
+        If 文件夹 = "" Then Exit Sub
+        path1 = 文件夹
         '-----------------------------------------------------------------
         Form7.Text = "选择编辑参数"
         编辑参数 = True
@@ -637,5 +633,310 @@ L:
     Private Sub 断面成图ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 断面成图ToolStripMenuItem.Click
         Form12.MdiParent = Me
         Form12.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Sets acadApp to the running AutoCAD, or to a new one when none runs, and ThisDrawing to
+    ''' its document.
+    ''' </summary>
+    Sub ConnectToAcad()
+        Try
+            acadApp = GetObject(, "AutoCAD.Application")
+        Catch ex As Exception
+            acadApp = CreateObject("AutoCAD.Application")
+        End Try
+        ThisDrawing = acadApp.ActiveDocument
+    End Sub
+
+    ''' <summary>
+    ''' Lets the user choose a project folder, starting at path3. Gives "" when given up.
+    ''' </summary>
+    Function 选择项目文件夹() As String
+        FolderBrowserDialog1.SelectedPath = path3
+        If FolderBrowserDialog1.ShowDialog = Windows.Forms.DialogResult.OK Then Return FolderBrowserDialog1.SelectedPath
+        MsgBox("已放弃打开项目，未读取到数据！")
+        Return ""
+    End Function
+
+    ''' <summary>
+    ''' Reads a comma-separated file up to its first empty line: row 0 holds the first line's
+    ''' fields as text, rows 1 to 行数 the later lines' fields as numbers, column j the j-th field.
+    ''' </summary>
+    Function 读取表格(ByVal 文件名 As String, ByRef 行数 As Integer) As Object(,)
+        Dim 行 As New List(Of String())
+        Dim 列数 As Integer = 1
+        Using objReader As New IO.StreamReader(文件名, System.Text.Encoding.Default)
+            Do
+                al = objReader.ReadLine
+                If al = "" Then Exit Do
+                行.Add(Split(al, ","))
+                列数 = Math.Max(列数, 行(行.Count - 1).Length)
+            Loop
+        End Using
+        行数 = 行.Count - 1
+        Dim 表(行数, 列数 - 1) As Object
+        For r As Integer = 0 To 行数
+            For j As Integer = 0 To 行(r).Length - 1
+                If r = 0 Then 表(r, j) = 行(r)(j) Else 表(r, j) = Val(行(r)(j))
+            Next
+        Next
+        Return 表
+    End Function
+
+    ''' <summary>
+    ''' Reads sFileName, the vertical profile (里程,高程,半径 for the start point, each grade change
+    ''' point and the end point), into what 标高 reads: jdi1 and jdi2 are the grades in and out of
+    ''' each point, sjdt the tangent length R·|jdi1 − jdi2|/2, and sqd(i) the chainage from which
+    ''' grade change point i applies.
+    ''' </summary>
+    Sub 读取竖曲线参数()
+        Dim 表 As Object(,) = 读取表格(sFileName, n3)
+        ReDim sjdk(n3 - 1), sjdh(n3 - 1), sjdr(n3 - 1), sjdt(n3 - 1), jdi1(n3 - 1), jdi2(n3 - 1), sqd(n3 - 1)
+        For j As Integer = 0 To n3 - 1
+            sjdk(j) = 表(j + 1, 0) : sjdh(j) = 表(j + 1, 1) : sjdr(j) = 表(j + 1, 2)
+            If j > 0 Then
+                jdi1(j) = (sjdh(j) - sjdh(j - 1)) / (sjdk(j) - sjdk(j - 1))
+                jdi2(j - 1) = jdi1(j)
+            End If
+        Next
+        For j As Integer = 1 To n3 - 2
+            sjdt(j) = sjdr(j) * Math.Abs(jdi1(j) - jdi2(j)) / 2
+            sqd(j) = sjdk(j) - sjdt(j)
+        Next
+        sqd(1) = sjdk(0)
+        sqd(n3 - 1) = sjdk(n3 - 1)
+    End Sub
+
+    ''' <summary>
+    ''' Reads the roadbed parameter files of path1: 基本参数 from the data line of 路基参数.txt, and
+    ''' each side's tables as 读取表格 lays them out, with their data row counts.
+    ''' </summary>
+    Sub 路基参数读取()
+        Dim 行数 As Integer
+        Dim 表 As Object(,) = 读取表格(path1 + "\路基参数.txt", 行数)
+        ReDim 基本参数(表.GetUpperBound(1))
+        For j As Integer = 0 To 表.GetUpperBound(1)
+            基本参数(j) = 表(1, j)
+        Next
+        左路幅 = 读取表格(path1 + "\左路幅参数.txt", n11)
+        右路幅 = 读取表格(path1 + "\右路幅参数.txt", n12)
+        左填方 = 读取表格(path1 + "\左幅填方参数.txt", n13)
+        右填方 = 读取表格(path1 + "\右幅填方参数.txt", n14)
+        左挖方 = 读取表格(path1 + "\左幅挖方参数.txt", n15)
+        右挖方 = 读取表格(path1 + "\右幅挖方参数.txt", n16)
+    End Sub
+
+    ''' <summary>
+    ''' The design section of one side from the centre out, as pairs of offset (from 中心X,
+    ''' unsigned) and height: the road surface points of 路面数据, in cut the ditch (挖方水沟宽
+    ''' wide, 挖方水沟深 below the shoulder edge), then each step of 边坡: its platform, then its
+    ''' slope, down in fill and up in cut. 路幅计算, 确定左幅路面 and 边坡计算 must run first.
+    ''' </summary>
+    Function 设计断面线() As Double()
+        Dim 线 As New List(Of Double)
+        For Each j As Integer In {6, 4, 2, 0}
+            线.AddRange({Math.Abs(路面数据(j) - 中心X), 路面数据(j + 1)})
+        Next
+        Dim 外距 As Double = Math.Abs(路面数据(0) - 中心X), 高程 As Double = 路面数据(1), 方向 As Integer = -1
+        If zzb > 路肩高 Then
+            方向 = 1
+            线.AddRange({外距, 高程 - 挖方水沟深, 外距 + 挖方水沟宽, 高程 - 挖方水沟深, 外距 + 挖方水沟宽, 高程})
+            外距 = 外距 + 挖方水沟宽
+        End If
+        For j As Integer = 0 To 边坡.GetUpperBound(0)
+            外距 = 外距 + 边坡(j, 0)
+            线.AddRange({外距, 高程})
+            外距 = 外距 + 边坡(j, 1) * 边坡(j, 2)
+            高程 = 高程 + 方向 * 边坡(j, 1)
+            线.AddRange({外距, 高程})
+        Next
+        Return 线.ToArray()
+    End Function
+
+    ''' <summary>
+    ''' The height at 横距 on a line of x, height pairs with x ascending, straight between the
+    ''' points; upright pieces are passed over, and beyond either end the end piece runs on.
+    ''' </summary>
+    Function 线上高程(ByVal 线() As Double, ByVal 横距 As Double) As Double
+        Dim 段 As Integer = 1
+        For 点号 As Integer = 1 To 线.Length \ 2 - 1
+            If 线(2 * 点号) > 线(2 * 点号 - 2) Then 段 = 点号
+            If 段 = 点号 And 线(2 * 点号) >= 横距 Then Exit For
+        Next
+        Return 线(2 * 段 - 1) + (横距 - 线(2 * 段 - 2)) * (线(2 * 段 + 1) - 线(2 * 段 - 1)) / (线(2 * 段) - 线(2 * 段 - 2))
+    End Function
+
+    ''' <summary>
+    ''' w in radians as 度°分′秒″, the way Form5 shows bearings.
+    ''' </summary>
+    Function 切线方位文本() As String
+        Dim 方位 As Double = w
+        If 方位 < 0 Then 方位 = 方位 + 2 * Math.PI
+        If 方位 > 2 * Math.PI Then 方位 = 方位 - 2 * Math.PI
+        方位 = 方位 * 180 / Math.PI
+        Dim du As String = Format(Int(方位), "0")
+        Dim fen As String = Format(Int((方位 - du) * 60), "00")
+        Return du + "°" + fen + "′" + Format(Math.Round((方位 - du - fen / 60) * 3600, 1), "00.0") + "″"
+    End Function
+
+    ''' <summary>
+    ''' An angle written as ddd.mmss, in radians. For example, 123.4530 is 123°45′30″.
+    ''' </summary>
+    Function 度分秒转弧度(ByVal 度分秒 As Double) As Double
+        Dim 度 As Double = Int(度分秒 + 0.0000001)
+        Dim 分 As Double = Int((度分秒 - 度) * 100 + 0.00001)
+        Dim 秒 As Double = ((度分秒 - 度) * 100 - 分) * 100
+        Return (度 + 分 / 60 + 秒 / 3600) * Math.PI / 180
+    End Function
+
+    ' Row actions of the grids in Form5, Form6 and Form9.
+    Sub 删除当前行(ByVal 表格 As DataGridView)
+        If 表格.CurrentRow IsNot Nothing AndAlso Not 表格.CurrentRow.IsNewRow Then 表格.Rows.Remove(表格.CurrentRow)
+    End Sub
+
+    Sub 插入空行(ByVal 表格 As DataGridView)
+        If 表格.CurrentRow Is Nothing Then 表格.Rows.Add() Else 表格.Rows.Insert(表格.CurrentRow.Index, 1)
+    End Sub
+
+    ''' <summary>
+    ''' Puts the clipboard's text (a row a line, tab-separated) into the grid from the current
+    ''' cell on, adding rows as needed.
+    ''' </summary>
+    Sub 粘贴表格(ByVal 表格 As DataGridView)
+        Dim 首行 As Integer = 0, 首列 As Integer = 0
+        If 表格.CurrentCell IsNot Nothing Then 首行 = 表格.CurrentCell.RowIndex : 首列 = 表格.CurrentCell.ColumnIndex
+        Dim 行文本() As String = Split(Clipboard.GetText().Replace(vbCr, "").TrimEnd(vbLf), vbLf)
+        For r As Integer = 0 To 行文本.Length - 1
+            Do While 首行 + r >= 表格.Rows.Count OrElse 表格.Rows(首行 + r).IsNewRow
+                表格.Rows.Add()
+            Loop
+            Dim 字段() As String = Split(行文本(r), vbTab)
+            For j As Integer = 0 To Math.Min(字段.Length, 表格.ColumnCount - 首列) - 1
+                表格.Item(首列 + j, 首行 + r).Value = 字段(j)
+            Next
+        Next
+    End Sub
+
+    ''' <summary>
+    ''' Puts each row's point (X in column 3, Y in column 4) into AutoCAD's model space with the
+    ''' row's 序号 beside it.
+    ''' </summary>
+    Sub 展点到CAD(ByVal 表格 As DataGridView)
+        ConnectToAcad()
+        acadApp.Visible = True
+        For Each 行 As DataGridViewRow In 表格.Rows
+            If 行.IsNewRow OrElse Convert.ToString(行.Cells(3).Value) = "" OrElse Convert.ToString(行.Cells(4).Value) = "" Then Continue For
+            Dim 点位() As Double = {Val(行.Cells(4).Value), Val(行.Cells(3).Value), 0}
+            ThisDrawing.ModelSpace.AddPoint(点位)
+            ThisDrawing.ModelSpace.AddText(Convert.ToString(行.Cells(0).Value), 点位, 1)
+        Next
+        acadApp.ZoomAll()
+    End Sub
+
+    Private Sub 打开OToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 打开OToolStripMenuItem.Click
+        Dim 文件夹 As String = 选择项目文件夹()
+        If 文件夹 = "" Then Exit Sub
+        path1 = 文件夹
+        sFileName = path1 + "\平面参数.txt"
+        读取平面参数()
+        sFileName = path1 + "\断链参数.txt"
+        读取断链参数()
+        sFileName = path1 + "\竖曲线参数.txt"
+        读取竖曲线参数()
+        If jsff = 1 Then
+            计算起点 = 交点里程(0) : 计算终点 = 终点里程(n1)
+        Else
+            计算起点 = xyk(1) : 计算终点 = xyk(n5 + 1)
+        End If
+    End Sub
+
+    Private Sub 新建_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 新建.Click
+        Dim 文件夹 As String = 选择项目文件夹()
+        If 文件夹 = "" Then Exit Sub
+        path4 = 文件夹
+        Form7.Text = "选择输入参数"
+        编辑参数 = False
+        Form7.MdiParent = Me
+        Form7.Show()
+    End Sub
+
+    Private Sub 帮助_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 帮助.Click
+        Form11.MdiParent = Me
+        Form11.Show()
+    End Sub
+
+    ''' <summary>
+    ''' Adjusts the connecting traverse of 导线点参数.txt (rows: back point B, start A, the new
+    ''' points, end C, far point D). The bearing B→A is carried through the left angles to C→D;
+    ''' the angular misclosure is shared equally among the angles, the coordinate misclosure in
+    ''' proportion to the side lengths. Writes 导线平差成果.txt.
+    ''' </summary>
+    Private Sub 附合导线平差ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 附合导线平差ToolStripMenuItem.Click
+        If path1 = "" Then
+            MsgBox("请先打开项目文件!", MsgBoxStyle.OkOnly, "操作提示")
+            Exit Sub
+        End If
+        Dim 点数 As Integer
+        导线点 = 读取表格(path1 + "\导线点参数.txt", 点数)
+        ' 方位(r) is the bearing from row r to row r + 1; A is row 2 and C row 点数 - 1.
+        Dim 方位(点数 - 1) As Double
+        方位(1) = Math.Atan2(导线点(2, 4) - 导线点(1, 4), 导线点(2, 3) - 导线点(1, 3))
+        For r As Integer = 2 To 点数 - 1
+            方位(r) = 方位(r - 1) + 度分秒转弧度(导线点(r, 1)) - Math.PI
+        Next
+        Dim 角闭合差 As Double = 方位(点数 - 1) - Math.Atan2(导线点(点数, 4) - 导线点(点数 - 1, 4), 导线点(点数, 3) - 导线点(点数 - 1, 3))
+        角闭合差 = 角闭合差 - 2 * Math.PI * Math.Round(角闭合差 / 2 / Math.PI)
+        Dim 总长, fx, fy As Double
+        For r As Integer = 2 To 点数 - 2
+            方位(r) = 方位(r) - 角闭合差 * (r - 1) / (点数 - 2)
+            总长 = 总长 + 导线点(r, 2)
+            fx = fx + 导线点(r, 2) * Math.Cos(方位(r))
+            fy = fy + 导线点(r, 2) * Math.Sin(方位(r))
+        Next
+        fx = fx - (导线点(点数 - 1, 3) - 导线点(2, 3))
+        fy = fy - (导线点(点数 - 1, 4) - 导线点(2, 4))
+        Dim 成果 As New List(Of String) From {"点名,X,Y"}
+        Dim 点X As Double = 导线点(2, 3), 点Y As Double = 导线点(2, 4)
+        For r As Integer = 2 To 点数 - 1
+            成果.Add(导线点(r, 0) & "," & Format(点X, "0.000") & "," & Format(点Y, "0.000"))
+            点X = 点X + 导线点(r, 2) * (Math.Cos(方位(r)) - fx / 总长)
+            点Y = 点Y + 导线点(r, 2) * (Math.Sin(方位(r)) - fy / 总长)
+        Next
+        IO.File.WriteAllLines(path1 + "\导线平差成果.txt", 成果.ToArray(), System.Text.Encoding.Default)
+        Dim f As Double = Math.Sqrt(fx ^ 2 + fy ^ 2)
+        MsgBox("角度闭合差：" & Format(角闭合差 * 180 / Math.PI * 3600, "0.0") & "″" & vbCrLf & "fx=" & Format(fx, "0.000") & "  fy=" & Format(fy, "0.000") & "  f=" & Format(f, "0.000") & vbCrLf & "相对闭合差：1/" & Int(总长 / f), MsgBoxStyle.OkOnly, "附合导线平差")
+    End Sub
+
+    ''' <summary>
+    ''' Draws the centreline from 计算起点 to 计算终点 as one polyline (a point every 5 m and the
+    ''' end) with the chainage, chain breaks applied, at each whole 100 m.
+    ''' </summary>
+    Private Sub 绘线路平面图ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles 绘线路平面图ToolStripMenuItem.Click
+        If path1 = "" Then
+            MsgBox("请先打开项目文件!", MsgBoxStyle.OkOnly, "操作提示")
+            Exit Sub
+        End If
+        ConnectToAcad()
+        acadApp.Visible = True
+        Dim 顶点 As New List(Of Double)
+        Dim 里程 As Double = 计算起点
+        Do
+            k = 里程
+            If jsff = 1 Then 交点法中桩坐标() Else 线元法积分计算()
+            顶点.AddRange({d, c})
+            If 里程 >= 计算终点 Then Exit Do
+            里程 = Math.Min(里程 + 5, 计算终点)
+        Loop
+        ThisDrawing.ModelSpace.AddLightWeightPolyline(顶点.ToArray())
+        For 里程 = Math.Ceiling(计算起点 / 100) * 100 To 计算终点 Step 100
+            k = 里程
+            If jsff = 1 Then 交点法中桩坐标() Else 线元法积分计算()
+            For j As Integer = 1 To n2
+                If k > dlqk(j) Then k = k - dlqk(j) + dlhk(j)
+            Next
+            文字 = Form2.ComboBox1.Text & Int(k / 1000) & "+" & Format(k - 1000 * Int(k / 1000), "000.###")
+            ThisDrawing.ModelSpace.AddText(文字, New Double() {d, c, 0}, Val(Form2.TextBox4.Text))
+        Next
+        acadApp.ZoomAll()
     End Sub
 End Class

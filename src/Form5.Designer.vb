@@ -168,7 +168,6 @@ Partial Class Form5
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
         Me.DataGridView1.RowTemplate.Height = 23
-        Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.ColumnHeaderSelect
         Me.DataGridView1.Size = New System.Drawing.Size(538, 274)
         Me.DataGridView1.TabIndex = 124
         '
@@ -575,6 +574,7 @@ Partial Class Form5
         Me.Name = "Form5"
         Me.Text = "结构物角点坐标"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.ColumnHeaderSelect
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ContextMenuStrip2.ResumeLayout(False)
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()

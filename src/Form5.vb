@@ -135,7 +135,7 @@ Public Class Form5
                 zxfw = hxfw - Math.PI / 2
             End If
             If w < 0 Then w = w + 2 * Math.PI
-            If w > 2 * Math.PI Then w = w - Math.PI
+            If w > 2 * Math.PI Then w = w - 2 * Math.PI
             ' Splits w into degrees, minutes and seconds. For example, 123.5125 gives 123, "30"
             ' and "45.0". du and fen are strings that get converted back to numbers in the
             ' arithmetic.
@@ -337,7 +337,7 @@ Public Class Form5
         Next
     End Sub
     Private Sub gcExcel(ByVal xlApp As Excel.Application, ByVal xlbook As Excel.Workbook, ByVal xlsheet As Excel.Worksheet)
-        If xlApp IsNot Nothing Then
+        If xlApp IsNot Nothing AndAlso Runtime.InteropServices.Marshal.IsComObject(xlApp) Then
             Runtime.InteropServices.Marshal.ReleaseComObject(xlApp)
             Runtime.InteropServices.Marshal.ReleaseComObject(xlbook)
             Runtime.InteropServices.Marshal.ReleaseComObject(xlsheet)
@@ -357,6 +357,22 @@ Public Class Form5
         For i As Integer = 0 To DataGridView1.SelectedCells.Count - 1
             DataGridView1.SelectedCells(i).Value = ""
         Next
+    End Sub
+
+    Private Sub 删除一行ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Form1.删除当前行(DataGridView1)
+    End Sub
+
+    Private Sub 插入一行ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Form1.插入空行(DataGridView1)
+    End Sub
+
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Form1.粘贴表格(DataGridView1)
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Form1.展点到CAD(DataGridView1)
     End Sub
 
     Private Sub Form5_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

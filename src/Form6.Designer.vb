@@ -97,7 +97,6 @@ Partial Class Form6
         Me.DataGridView1.Name = "DataGridView1"
         Me.DataGridView1.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.None
         Me.DataGridView1.RowTemplate.Height = 23
-        Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.ColumnHeaderSelect
         Me.DataGridView1.Size = New System.Drawing.Size(644, 344)
         Me.DataGridView1.TabIndex = 124
         '
@@ -295,6 +294,7 @@ Partial Class Form6
         Me.Name = "Form6"
         Me.Text = "计算桩号"
         Me.WindowState = System.Windows.Forms.FormWindowState.Maximized
+        Me.DataGridView1.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.ColumnHeaderSelect
         CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ContextMenuStrip2.ResumeLayout(False)
         Me.ResumeLayout(False)

@@ -56,6 +56,26 @@ Partial Public Class Form6
         Me.CheckBox1.Checked = False
     End Sub
 
+    ''' <summary>
+    ''' For each row with X and Y: its 桩号, 偏距, 设计Z and 切线方位 through Form1.计算桩号.
+    ''' </summary>
+    Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+        For 行号 As Integer = 0 To Me.DataGridView1.RowCount - 1
+            If Me.DataGridView1.Rows(行号).IsNewRow OrElse Convert.ToString(Me.DataGridView1.Item(3, 行号).Value) = "" OrElse Convert.ToString(Me.DataGridView1.Item(4, 行号).Value) = "" Then Continue For
+            x = Val(Me.DataGridView1.Item(3, 行号).Value)
+            y = Val(Me.DataGridView1.Item(4, 行号).Value)
+            Form1.计算桩号()
+            Me.DataGridView1.Item(0, 行号).Value = 行号 + 1
+            Me.DataGridView1.Item(1, 行号).Value = k
+            Me.DataGridView1.Item(2, 行号).Value = m
+            Me.DataGridView1.Item(5, 行号).Value = gaochen
+            Me.DataGridView1.Item(6, 行号).Value = Form1.切线方位文本()
+        Next
+        Me.Button5.Enabled = True
+        Me.Button7.Enabled = True
+        Me.展点到CADToolStripMenuItem.Enabled = True
+    End Sub
+
     Private Sub ToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItem1.Click
         Clipboard.Clear()
         Clipboard.SetDataObject(Me.DataGridView1.GetClipboardContent())
@@ -159,6 +179,22 @@ Partial Public Class Form6
         KillProcess("Excel.exe")        '测试发现另一个Excel进程，在这里杀掉它
     End Sub
 
+    Private Sub 删除一行ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Form1.删除当前行(DataGridView1)
+    End Sub
+
+    Private Sub 插入一行ToolStripMenuItem_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Form1.插入空行(DataGridView1)
+    End Sub
+
+    Private Sub ToolStripMenuItem2_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Form1.粘贴表格(DataGridView1)
+    End Sub
+
+    Private Sub Button7_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+        Form1.展点到CAD(DataGridView1)
+    End Sub
+
     Public Sub KillProcess(ByVal processName As String)
         Dim myproc As Diagnostics.Process
         For Each myproc In Diagnostics.Process.GetProcessesByName(processName)
@@ -171,7 +207,7 @@ Partial Public Class Form6
 
     Private Sub gcExcel(ByVal xlApp As Excel.Application, ByVal xlbook As Excel.Workbook, ByVal xlsheet As Excel.Worksheet)
         '释放资源
-        If xlApp IsNot Nothing Then
+        If xlApp IsNot Nothing AndAlso Marshal.IsComObject(xlApp) Then
             Marshal.ReleaseComObject(xlApp)
             Marshal.ReleaseComObject(xlbook)
             Marshal.ReleaseComObject(xlsheet)

@@ -4,6 +4,18 @@ Public Class Form9
         Clipboard.SetDataObject(Me.DataGridView1.GetClipboardContent)
     End Sub
 
+    Private Sub 粘贴ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 粘贴ToolStripMenuItem.Click
+        Form1.粘贴表格(Me.DataGridView1)
+    End Sub
+
+    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click, 删除一行ToolStripMenuItem.Click
+        Form1.删除当前行(Me.DataGridView1)
+    End Sub
+
+    Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click, 插入一行ToolStripMenuItem.Click
+        Form1.插入空行(Me.DataGridView1)
+    End Sub
+
     Private Sub 清除内容ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 清除内容ToolStripMenuItem.Click
         Dim i As Integer
         For i = 0 To Me.DataGridView1.SelectedCells.Count - 1
