@@ -162,7 +162,7 @@ Public Class Form1
             r = Math.Atan((y - d) / (x - c))
             ' Atan only covers -π/2..π/2, so adding π or 2π puts the bearing into 0..2π. For
             ' example, dx = 1 and dy = 1 gives π/4 + 2π, which the next line folds back to π/4.
-            If (x - c > 0) Then
+            If (x - c >= 0) Then
                 r = r + 2 * Math.PI
             Else
                 r = r + Math.PI
@@ -295,7 +295,6 @@ L:
     End Sub
 
     Sub 线元法参数()
-        Dim v1, v2, v3 As Double
         Dim objReader As New IO.StreamReader(sFileName, System.Text.Encoding.Default)
         ' Five header lines precede the element rows: start chainage, X, Y, bearing and a column
         ' header.
@@ -324,12 +323,9 @@ L:
 
         al = objReader1.ReadLine
         hang = Split(al, ",")
-        v1 = Int(Val(hang(1)))
         ' The bearing is read as dd.mmss. For example, 123.4530 becomes 123 + 45/60 + 30/3600
         ' degrees.
-        v2 = Int((Val(hang(1)) - v1) * 100) / 60
-        v3 = (Val(hang(1)) * 100 - Int(Val(hang(1)) * 100)) / 36
-        xyfwj(1) = ((v1 + v2 + v3) * Math.PI / 180)
+        xyfwj(1) = 度分秒转弧度(Val(hang(1)))
 
         al = objReader1.ReadLine : al = objReader1.ReadLine
         hang = Split(al, ",")
@@ -773,10 +769,8 @@ L:
         Dim 方位 As Double = w
         If 方位 < 0 Then 方位 = 方位 + 2 * Math.PI
         If 方位 > 2 * Math.PI Then 方位 = 方位 - 2 * Math.PI
-        方位 = 方位 * 180 / Math.PI
-        Dim du As String = Format(Int(方位), "0")
-        Dim fen As String = Format(Int((方位 - du) * 60), "00")
-        Return du + "°" + fen + "′" + Format(Math.Round((方位 - du - fen / 60) * 3600, 1), "00.0") + "″"
+        Dim 秒 As Double = Math.Round(方位 * 180 / Math.PI * 3600, 1)
+        Return Int(秒 / 3600) & "°" & Format(Int(秒 / 60) Mod 60, "00") & "′" & Format(秒 - 60 * Int(秒 / 60), "00.0") & "″"
     End Function
 
     ''' <summary>

@@ -28,8 +28,9 @@ Public Module 测试工具
     Function 打开项目(ByVal 平面 As String, ByVal 断链 As String, ParamArray 其他() As String) As String
         Dim 文件夹 As String = 新项目({"平面参数.txt", 平面, "竖曲线参数.txt", 竖曲线, "断链参数.txt", 断链}.Concat(其他).ToArray())
         path3 = 文件夹
-        Using New 对话框应答()
+        Using 应答 As New 对话框应答()
             项目.Forms.Form1.打开OToolStripMenuItem.PerformClick()
+            Assert.Empty(应答.消息)
         End Using
         Return 文件夹
     End Function
@@ -48,7 +49,7 @@ Public Module 测试工具
     End Function
 
     ''' <summary>
-    ''' While it lives, answers every modal dialog: a file dialog through its Open or Save button,
+    ''' While it lives, answers every modal dialog: a file or folder dialog through its Open, Save or OK button,
     ''' any other with OK. Keeps the text of each message box.
     ''' </summary>
     Public Class 对话框应答
@@ -62,10 +63,10 @@ Public Module 测试工具
         End Sub
 
         Private Sub 应答(ByVal sender As Object, ByVal e As EventArgs)
-            For Each 窗体 As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
+            For Each 窗体 As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList()
                 Dim 文本 As FieldInfo = 窗体.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 If 文本 IsNot Nothing Then 消息.Add(文本.GetValue(窗体))
-                Dim 按钮 As Button = 所有控件(窗体).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save")
+                Dim 按钮 As Button = 所有控件(窗体).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save" OrElse b.Text = "OK")
                 If 按钮 IsNot Nothing Then 按钮.PerformClick() Else 窗体.DialogResult = DialogResult.OK
             Next
         End Sub

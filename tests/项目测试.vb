@@ -5,6 +5,8 @@ Public Class 项目测试
         Dim 主窗体 As Form = Nothing
         AddHandler 项目.Forms.Form11.VisibleChanged, Sub(s, e) 主窗体 = CType(s, Form).MdiParent
         Global.道路速测内业处理.My.MyApplication.Main({})
+        ' The ended run leaves its quit message behind; taken here, it ends no later test's dialog.
+        Application.DoEvents()
         Assert.IsType(Of Form1)(主窗体)
         Assert.True(主窗体.IsDisposed)
     End Sub
