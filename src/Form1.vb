@@ -656,7 +656,8 @@ L:
 
     ''' <summary>
     ''' Reads a comma-separated file up to its first empty line: row 0 holds the first line's
-    ''' fields as text, rows 1 to 行数 the later lines' fields as numbers, column j the j-th field.
+    ''' fields, rows 1 to 行数 the later lines', column j the j-th field; after the first line a
+    ''' number or an empty field is kept as a number, other text as text.
     ''' </summary>
     Function 读取表格(ByVal 文件名 As String, ByRef 行数 As Integer) As Object(,)
         Dim 行 As New List(Of String())
@@ -673,7 +674,8 @@ L:
         Dim 表(行数, 列数 - 1) As Object
         For r As Integer = 0 To 行数
             For j As Integer = 0 To 行(r).Length - 1
-                If r = 0 Then 表(r, j) = 行(r)(j) Else 表(r, j) = Val(行(r)(j))
+                Dim 字段 As String = 行(r)(j)
+                If r > 0 AndAlso (字段 = "" OrElse IsNumeric(字段)) Then 表(r, j) = Val(字段) Else 表(r, j) = 字段
             Next
         Next
         Return 表

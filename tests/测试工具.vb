@@ -49,7 +49,7 @@ Public Module 测试工具
     End Function
 
     ''' <summary>
-    ''' While it lives, answers every modal dialog: a file or folder dialog through its Open, Save or OK button,
+    ''' While it lives, answers every modal dialog: a file dialog through its Open or Save button,
     ''' any other with OK. Keeps the text of each message box.
     ''' </summary>
     Public Class 对话框应答
@@ -66,7 +66,7 @@ Public Module 测试工具
             For Each 窗体 As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList()
                 Dim 文本 As FieldInfo = 窗体.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 If 文本 IsNot Nothing Then 消息.Add(文本.GetValue(窗体))
-                Dim 按钮 As Button = 所有控件(窗体).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save" OrElse b.Text = "OK")
+                Dim 按钮 As Button = 所有控件(窗体).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save")
                 If 按钮 IsNot Nothing Then 按钮.PerformClick() Else 窗体.DialogResult = DialogResult.OK
             Next
         End Sub

@@ -2,6 +2,7 @@
 Public Class 项目测试
     <Fact>
     Sub 启动时关于窗体显示在主窗体内然后日期检查关闭主窗体()
+        项目.Forms.Form1 = Nothing
         Dim 主窗体 As Form = Nothing
         AddHandler 项目.Forms.Form11.VisibleChanged, Sub(s, e) 主窗体 = CType(s, Form).MdiParent
         Global.道路速测内业处理.My.MyApplication.Main({})
