@@ -28,6 +28,6 @@ Public Class Form7
         Next
         Form9.MdiParent = Form1
         Form9.Show()
-        Me.Close()
+        Me.Hide()
     End Sub
 End Class
