@@ -39,7 +39,6 @@ Public Class Form12
 
     End Sub
     Private Sub ComboBox2_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles ComboBox2.SelectedIndexChanged
-        Dim d1, f1, m1 As Double
         sFileName = path1 + "\隧道参数.txt"
         Dim MyFile As IO.StreamReader
         MyFile = New IO.StreamReader(sFileName, System.Text.Encoding.Default)
@@ -75,11 +74,8 @@ Public Class Form12
                     sdr2(j) = hang(4)
                     sdxyc(j) = hang(5)
                     ' Azimuth is stored as degrees.minutesseconds. For example, 30.1530 gives 30 +
-                    ' 15/60 + 0.30/36 = 30.2583 degrees.
-                    d1 = Int(sdfw(j))
-                    f1 = Int((sdfw(j) - d1) * 100) / 60
-                    m1 = (sdfw(j) * 100 - Int(sdfw(j) * 100)) / 36
-                    sdfw(j) = d1 + f1 + m1
+                    ' 15/60 + 30/3600 = 30.2583 degrees.
+                    sdfw(j) = Form1.度分秒转弧度(sdfw(j)) * 180 / Math.PI
                     ' Element start chainages accumulate from 0, so they are measured from the
                     ' profile start, not absolute. Lengths 5 and 3 give starts 0 and 5 and ends 5
                     ' and 8.
@@ -94,12 +90,13 @@ Public Class Form12
             n6 = n6 + 1
         Loop Until n6 > 1000
     End Sub
-    Public Sub 线元法积分计算()
+    Public Sub 线元法积分计算(Optional ByVal 线元 As Integer = -1)
         Dim ddx, ddy As Decimal
         For i = 0 To sdxygs
-            ' The first element whose range holds k wins, so a shared boundary belongs to the
-            ' earlier element. If none matches, c, d and w keep their previous values.
-            If k >= sdxyk(i) And k <= sdxyzd(i) Then
+            ' A given 线元 is used as it is. Otherwise the first element whose range holds k wins,
+            ' so a shared boundary belongs to the earlier element. If none matches, c, d and w
+            ' keep their previous values.
+            If 线元 = i Or (线元 < 0 And k >= sdxyk(i) And k <= sdxyzd(i)) Then
                 If sdr1(i) = 0 Then
                     起点曲率 = 0
                 Else
@@ -221,7 +218,7 @@ CC:
                 pline2DObj.Layer = "里程"
                 For nn5 = 0 To sdxygs
                     k = sdxyk(nn5)
-                    线元法积分计算()
+                    线元法积分计算(nn5)
                     ' c sums cosines and d sums sines, so d maps to drawing X and c maps to
                     ' drawing Y.
                     pt2(0) = d + 中心X
@@ -230,7 +227,7 @@ CC:
                     ' evaluation.
                     rr = w
                     k = sdxyk(nn5) + sdxyc(nn5)
-                    线元法积分计算()
+                    线元法积分计算(nn5)
                     pt3(0) = d + 中心X
                     pt3(1) = c + 中心Y
                     If sdr1(nn5) = 0 And sdr2(nn5) = 0 Then
@@ -263,7 +260,7 @@ CC:
                         ReDim fitPoints(3 * nn6 + 5)
                         For nn4 = 0 To nn6
                             k = sdxyk(nn5) + nn4 * 0.2
-                            线元法积分计算()
+                            线元法积分计算(nn5)
                             fitPoints(nn4 * 3) = d + 中心X
                             fitPoints(3 * nn4 + 1) = c + 中心Y
                             fitPoints(3 * nn4 + 2) = 0

@@ -72,8 +72,8 @@ Public Class Form5
         前后距(5) = (-Val(TextBox7.Text)) / 斜交角 : 左右距(5) = Val(TextBox9.Text)
         前后距(6) = Val(TextBox6.Text) / 斜交角 : 左右距(6) = Val(TextBox9.Text)
 
-        Dim begin1, end1, step1 As Decimal
-        Dim j, headno, jd As Integer
+        Dim begin1, end1, step1, j As Decimal
+        Dim headno, jd As Integer
         ' A single calculation is a range of one chainage, so the loop below serves both modes.
         If CheckBox1.Checked = False Then
             begin1 = Val(TextBox5.Text) : end1 = Val(TextBox5.Text) : step1 = 1
@@ -100,7 +100,7 @@ Public Class Form5
                 Exit Sub
             End If
         Else
-            If k < xyk(0) Or k > xyk(UBound(xyk)) Or zdlca < xyk(0) Or zdlca > xyk(UBound(xyk)) Then
+            If k < xyk(1) Or k > xyk(UBound(xyk)) Or zdlca < xyk(1) Or zdlca > xyk(UBound(xyk)) Then
                 MsgBox("里程超出了线路起止里程！" + vbCrLf + "请重新输入")
                 Exit Sub
             End If

@@ -30,8 +30,9 @@ Public Class 平差与绘图测试
 
     <Fact>
     Sub 隧道断面成图画出实测断面和设计轮廓()
-        ' A straight, a half circle of R 5 turning right, then a spiral.
-        Dim 文件夹 As String = 打开项目(交点法平面, 无断链, "隧道参数.txt", "单线,3,0|0,-5,0,0,0,3|3,-5,0,5,5,15.7079633|3,5,180,0,10,2")
+        ' A straight, a half circle of R 5 turning right, a spiral, then from corners the road
+        ' surface and a quarter circle of R 2 setting out at 45°30′.
+        Dim 文件夹 As String = 打开项目(交点法平面, 无断链, "隧道参数.txt", "单线,5,0|0,-5,0,0,0,3|3,-5,0,5,5,15.7079633|3,5,180,0,10,2|0.5,-5,90,0,0,10|0.5,5,45.30,2,2,3.14159265")
         File.WriteAllText(Path.Combine(文件夹, "断面测量保存数据.txt"), "10,0,-5,0,-5,3,0,8,5,3,5,0" & vbCrLf)
         项目.Forms.Form1.断面成图ToolStripMenuItem.PerformClick()
         Dim 窗体 As Form12 = 项目.Forms.Form12
@@ -43,10 +44,12 @@ Public Class 平差与绘图测试
             点击(窗体.Button1)
         End Using
         Dim 实体 As List(Of AcadEntity) = CType(acadApp, AcadApplication).ActiveDocument.ModelSpace.Items
-        Assert.Equal({"Spline 实测线", "Text 里程", "Line 设计线", "Arc 设计线", "Spline 设计线"}, 实体.Select(Function(e) e.Kind & " " & e.Layer))
+        Assert.Equal({"Spline 实测线", "Text 里程", "Line 设计线", "Arc 设计线", "Spline 设计线", "Line 设计线", "Arc 设计线"}, 实体.Select(Function(e) e.Kind & " " & e.Layer))
         Assert.Equal({-5, 10, 0, -5, 13, 0, 0, 18, 0, 5, 13, 0, 5, 10, 0}, 实体(0).Points)
         Assert.Equal({-5, 10, 0, -5, 13, 0}, 实体(2).Points.Select(Function(v) Math.Round(v, 2)))
         Assert.Equal({0, 13, 0, 5, 0, 3.14}, 实体(3).Points.Concat({实体(3).Radius, 实体(3).StartAngle, 实体(3).EndAngle}).Select(Function(v) Math.Round(v, 2)))
         Assert.Equal(AcColor.acMagenta, 实体(3).color)
+        Assert.Equal({-5, 10.5, 0, 5, 10.5, 0}, 实体(5).Points.Select(Function(v) Math.Round(v, 2)))
+        Assert.Equal({6.4, 9.07, 0, 2, 0.7767, 2.3475}, 实体(6).Points.Select(Function(v) Math.Round(v, 2)).Concat({实体(6).Radius, 实体(6).StartAngle, 实体(6).EndAngle}.Select(Function(v) Math.Round(v, 4))))
     End Sub
 End Class

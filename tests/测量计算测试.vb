@@ -59,7 +59,7 @@ Public Class 测量计算测试
         Using New 对话框应答()
             点击(保存)
         End Using
-        Dim 行() As String = File.ReadAllLines(Directory.GetFiles(对话框.InitialDirectory, "*.xls").Single())
+        Dim 行() As String = File.ReadAllLines(Directory.GetFiles(对话框.InitialDirectory).Single())
         For r As Integer = 0 To 表格.RowCount - 1
             If Not 表格.Rows(r).IsNewRow Then Assert.Contains(行, Function(文字) 文字.Contains(单元格(表格, r, 3)) AndAlso 文字.Contains(单元格(表格, r, 表格.ColumnCount - 1)))
         Next
@@ -77,11 +77,25 @@ Public Class 测量计算测试
         打开项目(交点法平面, 无断链)
         项目.Forms.Form1.结构物角点ToolStripMenuItem.PerformClick()
         Dim 窗体 As Form5 = 项目.Forms.Form5
-        窗体.TextBox5.Text = "400"
+        窗体.TextBox5.Text = "400.5"
         点击(窗体.Button3)
+        Assert.Equal({"400.5"}, 窗体.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) 单元格(窗体.DataGridView1, r.Index, 1)).Distinct())
         Assert.Equal(6, 窗体.DataGridView1.RowCount)
         Dim 行() As String = 保存并展点(窗体.DataGridView1, 窗体.SaveFileDialog1, 窗体.Button5, 窗体.Button7)
-        Assert.Equal("DK0+400角点坐标计算表", 行(0).Trim())
+        Assert.Equal("DK0+400.5角点坐标计算表", 行(0).Trim())
+        ' Batch mode steps by half a metre.
+        窗体.CheckBox1.Checked = True
+        窗体.TextBox1.Text = "100" : 窗体.TextBox2.Text = "101" : 窗体.TextBox3.Text = "0.5"
+        点击(窗体.Button3)
+        Assert.Equal({100, 100.5, 101}, 窗体.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) Val(单元格(窗体.DataGridView1, r.Index, 1))).Distinct())
+        ' A 线元法 route starts at 500.
+        打开项目(线元法平面, 无断链)
+        窗体.CheckBox1.Checked = False
+        窗体.TextBox5.Text = "490"
+        Using 应答 As New 对话框应答()
+            点击(窗体.Button3)
+            Assert.Equal("里程超出了线路起止里程！" & vbCrLf & "请重新输入", 应答.消息.Single())
+        End Using
     End Sub
 
     <Fact>
