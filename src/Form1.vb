@@ -172,7 +172,9 @@ Public Class Form1
             i = Math.Abs(Math.Sin(r - w + Math.PI / 2))
             g = (((y - d) ^ 2 + (x - c) ^ 2) ^ 0.5) * Math.Sin(r - w + Math.PI / 2)
             If Math.Abs(Math.Sin(r - w + Math.PI / 2)) < 0.000005 Or Math.Abs(g) < 0.0003 Then Exit Do
-            k = k + g
+            ' A point beyond either end of the route takes the chainage of that end.
+            If (k <= 计算起点 And g < 0) Or (k >= 计算终点 And g > 0) Then Exit Do
+            k = Math.Min(Math.Max(k + g, 计算起点), 计算终点)
             If k < 0 Then k = 0
         Loop
         标高()
@@ -264,6 +266,7 @@ L:
             al = objReader.ReadLine
             If al = "" Then Exit For
         Next n2
+        objReader.Close()
         ReDim dlqk(n2), dlhk(n2)
 
         Dim objReader1 As New IO.StreamReader(sFileName, System.Text.Encoding.Default)
@@ -304,6 +307,7 @@ L:
             al = objReader.ReadLine
             If al = "" Then Exit For
         Next n5
+        objReader.Close()
 
         ReDim xyk(n5 + 1), xyx(n5), xyy(n5), xyfwj(n5), xyr1(n5), xyr2(n5), xycd(n5)
         Dim objReader1 As New IO.StreamReader(sFileName, System.Text.Encoding.Default)
@@ -359,6 +363,7 @@ L:
             al = objReader.ReadLine
             If al = "" Then Exit For
         Next n1
+        objReader.Close()
         ReDim 起点里程(n1)
         ReDim 交点里程(n1 + 1)
         ReDim 交点X(n1 + 1)

@@ -35,6 +35,7 @@ Public Class Form12
                 End If
                 n6 = n6 + 1
             Loop Until n6 > 1000
+            MyFile.Close()
         End If
 
     End Sub
@@ -89,6 +90,7 @@ Public Class Form12
             End If
             n6 = n6 + 1
         Loop Until n6 > 1000
+        MyFile.Close()
     End Sub
     Public Sub 线元法积分计算(Optional ByVal 线元 As Integer = -1)
         Dim ddx, ddy As Decimal
@@ -155,7 +157,11 @@ CC:
             MsgBox("未打开参数文件夹")
             Exit Sub
         End If
-        OpenFileDialog1.DefaultExt = path1
+        If sdxyk Is Nothing Then
+            MsgBox("未选择断面")
+            Exit Sub
+        End If
+        OpenFileDialog1.InitialDirectory = path1
         If OpenFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
 
             path2 = OpenFileDialog1.FileName

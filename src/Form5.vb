@@ -79,6 +79,10 @@ Public Class Form5
             begin1 = Val(TextBox5.Text) : end1 = Val(TextBox5.Text) : step1 = 1
         Else '如果是批量计算,则在for循环里计算
             begin1 = Val(TextBox1.Text) : end1 = Val(TextBox2.Text) : step1 = Val(TextBox3.Text)
+            If step1 = 0 Then
+                MsgBox("步长不能为零！" + vbCrLf + "请重新输入")
+                Exit Sub
+            End If
         End If
         ' Every value past dlqk(i) is shifted by dlqk(i) - dlhk(i). The start and end are both
         ' shifted before the range check, and each j in the loop below is shifted the same way.
@@ -143,6 +147,8 @@ Public Class Form5
             du = Format(Int(w), "0")
             fen = Format(Int((w - du) * 60), "00")
             miao = Format(Math.Round((w - du - fen / 60) * 3600, 1), "00.0")
+            If miao = "60.0" Then miao = "00.0" : fen = Format(fen + 1, "00")
+            If fen = "60" Then fen = "00" : du = Format(du + 1, "0")
             For jd = 1 To 6
                 DataGridView1.Rows.Add()
                 DataGridView1.Item(0, headno + jd - 1).Value = jd
@@ -164,6 +170,7 @@ Public Class Form5
 
     Public Sub 绘图()  '绘制结构物草图
         PictureBox1.Image = Nothing
+        If 图片1 IsNot Nothing Then 图片1.Dispose()
         Dim image1 As New Bitmap(PictureBox1.Width, PictureBox1.Height)
         Dim fmy As New FontFamily("Arial")
         Dim fo As New Font(fmy, 12, FontStyle.Regular, GraphicsUnit.Pixel)
@@ -223,6 +230,7 @@ Public Class Form5
         n = -Val(TextBox4.Text)
         ' A negative sweep draws the angle arc counterclockwise from the 3 o'clock direction.
         g3.DrawArc(p11, p1.X - 15, p1.Y - 15, 30, 30, 0, n)
+        g3.Dispose() : p11.Dispose() : b.Dispose() : fo.Dispose() : fmy.Dispose()
         PictureBox1.Image = image1
         图片1 = image1
         image1 = Nothing
@@ -238,7 +246,7 @@ Public Class Form5
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         SaveFileDialog1.Filter = "图形文件|*.jpg"
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            图片1.Save(SaveFileDialog1.FileName)
+            图片1.Save(SaveFileDialog1.FileName, Imaging.ImageFormat.Jpeg)
             FileClose()
         End If
     End Sub
@@ -269,15 +277,11 @@ Public Class Form5
         SaveFileDialog1.Filter = "Excel 2003 .xls文件|*.xls"
         SaveFileDialog1.FileName = myExcel.Cells(1, 1).value
         If SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK Then
-            myBook.SaveAs(SaveFileDialog1.FileName, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Excel.XlSaveAsAccessMode.xlNoChange, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value)
-        Else '选择取消后关闭EXCEL进程,否则EXCEL被激活，其他进程运行很慢。
-            Dim myProcessArray() As Process = Process.GetProcesses
-            Dim myProcess As Process
-            For Each myProcess In myProcessArray
-                If myProcess.ProcessName.ToUpper = "EXCEL" Then
-                    myProcess.Kill()
-                End If
-            Next
+            myBook.SaveAs(SaveFileDialog1.FileName, Excel.XlFileFormat.xlExcel8, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Excel.XlSaveAsAccessMode.xlNoChange, Missing.Value, Missing.Value, Missing.Value, Missing.Value, Missing.Value)
+        Else '选择取消后关闭本程序打开的EXCEL,否则EXCEL被激活，其他进程运行很慢。
+            myBook.Close(False)
+            myExcel.Quit()
+            gcExcel(myExcel, myBook, mySheet)
             Exit Sub
         End If
         myExcel.Visible = True

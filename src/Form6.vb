@@ -116,14 +116,11 @@ Partial Public Class Form6
         Me.SaveFileDialog1.Filter = "Excel 2003 .xls文件|*.xls"
         Me.SaveFileDialog1.FileName = xlApp.Cells(1, 1).value
         If (Me.SaveFileDialog1.ShowDialog() = Windows.Forms.DialogResult.OK) Then
-            xlBook.SaveAs(Me.SaveFileDialog1.FileName)   '注意此行会使Excel提示是否覆盖
+            xlBook.SaveAs(Me.SaveFileDialog1.FileName, Excel.XlFileFormat.xlExcel8)   '注意此行会使Excel提示是否覆盖
         Else
-            For Each p As Process In Process.GetProcesses
-                If p.ProcessName.ToUpper() = "EXCEL" Then
-
-                    p.Kill()
-                End If
-            Next
+            xlBook.Close(False)
+            xlApp.Quit()
+            gcExcel(xlApp, xlBook, xlSheet)
 
             Form1.WindowState = FormWindowState.Normal
             Exit Sub

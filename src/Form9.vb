@@ -77,9 +77,10 @@ Public Class Form9
                 If n = Me.DataGridView1.ColumnCount - 1 Then
                     stral = stral & Me.DataGridView1.Item(n, i).Value
                 Else
-                    ' A comma follows a value only when the next cell is non-empty, so blank cells
-                    ' leave no trailing comma. For example, cells "1","2","","" give "1,2".
-                    If n < Me.DataGridView1.ColumnCount - 1 And Me.DataGridView1.Item(n + 1, i).Value = "" Then
+                    ' A comma follows a value unless every later cell is empty, so blank cells
+                    ' leave no trailing comma. For example, cells "1","2","","" give "1,2" and
+                    ' "1","","3","" give "1,,3".
+                    If Enumerable.Range(n + 1, Me.DataGridView1.ColumnCount - n - 1).All(Function(列) Me.DataGridView1.Item(列, i).Value = "") Then
                         stral = stral & Me.DataGridView1.Item(n, i).Value
                     Else
                         stral = stral & Me.DataGridView1.Item(n, i).Value & ","
@@ -105,7 +106,7 @@ Public Class Form9
 
             System.IO.File.WriteAllLines(path1 + name, file, System.Text.Encoding.Default)
         End If
-        MsgBox("参数已保存到文件！", MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.YesNo, "提示")
+        MsgBox("参数已保存到文件！", MsgBoxStyle.OkOnly, "提示")
     End Sub
 
     ''' <summary>

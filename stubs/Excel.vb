@@ -1,7 +1,7 @@
 ' Stand-in for Excel's COM interop (Microsoft.Office.Interop.Excel): Excel cannot run here.
 ' Cells live in memory; PasteSpecial takes the clipboard's tab-separated text from the selected
-' cell; SaveAs and Save write the cells as tab-separated lines to the file name. Formatting
-' members only hold their values.
+' cell; SaveAs and Save write the cells as tab-separated lines to the file name, whatever the
+' format. Formatting members only hold their values; Close and Quit write nothing.
 Imports System.IO
 Imports System.Windows.Forms
 
@@ -10,6 +10,10 @@ Namespace Microsoft.Office.Interop.Excel
         xlNoChange = 1
         xlShared = 2
         xlExclusive = 3
+    End Enum
+
+    Public Enum XlFileFormat
+        xlExcel8 = 56
     End Enum
 
     Public Class Application
@@ -33,6 +37,9 @@ Namespace Microsoft.Office.Interop.Excel
             Next
             Return New Range(ActiveSheet, Math.Max(row, 1), Math.Max(column, 1))
         End Function
+
+        Public Sub Quit()
+        End Sub
 
         Public Function Columns(ByVal address As String) As Range
             Return Range(address)
@@ -80,6 +87,9 @@ Namespace Microsoft.Office.Interop.Excel
                           Optional ByVal Local As Object = Nothing)
             path = Filename
             Save()
+        End Sub
+
+        Public Sub Close(Optional ByVal SaveChanges As Object = Nothing)
         End Sub
 
         Public Sub Save()

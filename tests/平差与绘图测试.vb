@@ -38,8 +38,12 @@ Public Class 平差与绘图测试
         Dim 窗体 As Form12 = 项目.Forms.Form12
         ' A hidden MDI child never loads by itself.
         GetType(Form).GetMethod("OnLoad", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(窗体, {EventArgs.Empty})
-        窗体.ComboBox2.SelectedItem = "单线"
         窗体.OpenFileDialog1.InitialDirectory = 文件夹
+        Using 应答 As New 对话框应答()
+            点击(窗体.Button1)
+            Assert.Equal("未选择断面", 应答.消息.Single())
+        End Using
+        窗体.ComboBox2.SelectedItem = "单线"
         Using New 对话框应答()
             点击(窗体.Button1)
         End Using

@@ -50,14 +50,16 @@ Public Module 测试工具
 
     ''' <summary>
     ''' While it lives, answers every modal dialog: a file dialog through its Open or Save button,
-    ''' any other with OK. Keeps the text of each message box.
+    ''' any other with OK, or each with Cancel when so made. Keeps the text of each message box.
     ''' </summary>
     Public Class 对话框应答
         Implements IDisposable
         Public ReadOnly 消息 As New List(Of String)
         Private ReadOnly 计时器 As New Timer With {.Interval = 50}
+        Private ReadOnly 取消 As Boolean
 
-        Sub New()
+        Sub New(Optional ByVal 取消 As Boolean = False)
+            Me.取消 = 取消
             AddHandler 计时器.Tick, AddressOf 应答
             计时器.Start()
         End Sub
@@ -67,7 +69,13 @@ Public Module 测试工具
                 Dim 文本 As FieldInfo = 窗体.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 If 文本 IsNot Nothing Then 消息.Add(文本.GetValue(窗体))
                 Dim 按钮 As Button = 所有控件(窗体).OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Open" OrElse b.Text = "Save")
-                If 按钮 IsNot Nothing Then 按钮.PerformClick() Else 窗体.DialogResult = DialogResult.OK
+                If 取消 Then
+                    窗体.DialogResult = DialogResult.Cancel
+                ElseIf 按钮 IsNot Nothing Then
+                    按钮.PerformClick()
+                Else
+                    窗体.DialogResult = DialogResult.OK
+                End If
             Next
         End Sub
 

@@ -26,12 +26,28 @@ Public Class 测量计算测试
         Return {坐标表, 桩号表}
     End Function
 
+    ''' <summary>
+    ''' A point 20 m past the route end at 端点里程 (向外 = 1 past the far end, -1 before the
+    ''' start) and 3 m to the side takes that end's chainage in 计算桩号.
+    ''' </summary>
+    Private Sub 路线外的点取端点桩号(ByVal 端点里程 As Double, ByVal 向外 As Integer)
+        k = 端点里程
+        If jsff = 1 Then 项目.Forms.Form1.交点法中桩坐标() Else 项目.Forms.Form1.线元法积分计算()
+        x = c + 向外 * 20 * Math.Cos(w) + 3 * Math.Cos(w + Math.PI / 2)
+        y = d + 向外 * 20 * Math.Sin(w) + 3 * Math.Sin(w + Math.PI / 2)
+        Dim 主窗体 As Form1 = 项目.Forms.Form1
+        Assert.True(Threading.Tasks.Task.Run(AddressOf 主窗体.计算桩号).Wait(10000))
+        Assert.Equal(端点里程, k, 3)
+        Assert.Equal(Math.Sqrt(409), Math.Abs(m), 3)
+    End Sub
+
     <Fact>
     Sub 交点法缓和曲线与圆曲线上坐标与桩号互算()
         打开项目(交点法平面, 无断链)
         Dim 坐标表 As DataGridView = 坐标与桩号往返({{100, -5}, {360, 3}, {500, -7.5}, {640, 10}, {900, 0}})(0)
         Assert.Equal({"1", "1100.000", "995.000", "102", "0°00′00.0″"}, {0, 3, 4, 5, 6}.Select(Function(列) 单元格(坐标表, 0, 列)))
         Assert.Equal("30°00′00.0″", 单元格(坐标表, 4, 6))
+        路线外的点取端点桩号(计算终点, 1)
     End Sub
 
     <Fact>
@@ -40,6 +56,7 @@ Public Class 测量计算测试
         Assert.Equal({500.0, 880.0}, {计算起点, 计算终点})
         Dim 坐标表 As DataGridView = 坐标与桩号往返({{550, 0}, {620, -3}, {680, 6}, {760, -2}, {850, 5}})(0)
         Assert.Equal({"2035.045", "3035.663", "45°30′00.0″"}, {3, 4, 6}.Select(Function(列) 单元格(坐标表, 0, 列)))
+        路线外的点取端点桩号(500, -1)
     End Sub
 
     <Fact>
@@ -56,6 +73,17 @@ Public Class 测量计算测试
     ''' <summary>Saves the grid through Excel into a new folder and puts it into AutoCAD; gives the saved lines.</summary>
     Private Function 保存并展点(ByVal 表格 As DataGridView, ByVal 对话框 As SaveFileDialog, ByVal 保存 As Button, ByVal 展点 As Button) As String()
         对话框.InitialDirectory = 新项目()
+        ' Cancelling the save leaves another spreadsheet program of the user's running.
+        Dim 用户程序 As String = Path.Combine(新项目(), "EXCEL")
+        Process.Start("cp", "/bin/sleep " & 用户程序).WaitForExit()
+        Using 用户的Excel As Process = Process.Start(用户程序, "60")
+            Using New 对话框应答(取消:=True)
+                点击(保存)
+            End Using
+            Assert.False(用户的Excel.HasExited)
+            用户的Excel.Kill()
+        End Using
+        Assert.Empty(Directory.GetFiles(对话框.InitialDirectory))
         Using New 对话框应答()
             点击(保存)
         End Using
@@ -88,6 +116,11 @@ Public Class 测量计算测试
         窗体.TextBox1.Text = "100" : 窗体.TextBox2.Text = "101" : 窗体.TextBox3.Text = "0.5"
         点击(窗体.Button3)
         Assert.Equal({100, 100.5, 101}, 窗体.DataGridView1.Rows.Cast(Of DataGridViewRow).Select(Function(r) Val(单元格(窗体.DataGridView1, r.Index, 1))).Distinct())
+        窗体.TextBox3.Text = ""
+        Using 应答 As New 对话框应答()
+            点击(窗体.Button3)
+            Assert.Equal("步长不能为零！" & vbCrLf & "请重新输入", 应答.消息.Single())
+        End Using
         ' A 线元法 route starts at 500.
         打开项目(线元法平面, 无断链)
         窗体.CheckBox1.Checked = False

@@ -53,6 +53,9 @@ Public Class 项目测试
         Dim 文件 As String = Path.Combine(文件夹, "平面参数.txt")
         Assert.Equal({"起点里程,起点X,起点Y,终点X,终点Y", "0,1000,1000,2019.615,1300", "交点X,交点Y,缓和曲线1,缓和曲线2,半径", "1500,1000,60,60,500"}, File.ReadAllLines(文件))
         Dim 原文() As Byte = File.ReadAllBytes(文件)
+        ' Empty cells between filled ones keep their commas.
+        Dim 导线 As String = Path.Combine(文件夹, "导线点参数.txt")
+        File.WriteAllLines(导线, {"点名,观测角,边长,X,Y", "B,,,5000,5000"}, Text.Encoding.Default)
         path3 = 文件夹
         Using New 对话框应答()
             项目.Forms.Form1.编辑BToolStripMenuItem.PerformClick()
@@ -61,8 +64,12 @@ Public Class 项目测试
             Assert.Equal("编辑交点法平面参数", 项目.Forms.Form9.Text)
             Assert.Equal(5, 项目.Forms.Form9.DataGridView1.RowCount)
             点击(项目.Forms.Form9.Button3)
+            项目.Forms.Form7.ListBox1.SelectedItem = "导线点参数"
+            点击(项目.Forms.Form7.Button1)
+            点击(项目.Forms.Form9.Button3)
         End Using
         Assert.Equal(原文, File.ReadAllBytes(文件))
+        Assert.Equal({"点名,观测角,边长,X,Y", "B,,,5000,5000"}, File.ReadAllLines(导线, Text.Encoding.Default))
     End Sub
 
     <Fact>
