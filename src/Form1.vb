@@ -8,14 +8,14 @@ Public Class Form1
         Else
             路基宽 = 基本参数(2) + 加宽
         End If
-        路面数据(6) = Convert.ToDouble(0 + 中心X)
+        路面数据(6) = 中心X
         路面数据(7) = -基本参数(3) - 基本参数(0) * 路基横坡 + 中心Y '一级路面坐标    
-        路面数据(4) = z1 * Convert.ToDouble(隔离带) + Convert.ToDouble(中心X)
+        路面数据(4) = z1 * 隔离带 + 中心X
         路面数据(5) = 路面数据(7)
-        路面数据(2) = z1 * Convert.ToDouble(路基宽) - z1 * Convert.ToDouble(路肩宽度) + Convert.ToDouble(中心X)
-        路面数据(3) = 路面数据(7) + Convert.ToDouble((路基宽 - 路肩宽度 - 隔离带) * 路基横坡)
-        路面数据(0) = z1 * Convert.ToDouble(路基宽) + Convert.ToDouble(中心X)
-        路面数据(1) = 路面数据(3) + Convert.ToDouble(路肩宽度 * 路肩横坡)
+        路面数据(2) = z1 * 路基宽 - z1 * 路肩宽度 + 中心X
+        路面数据(3) = 路面数据(7) + (路基宽 - 路肩宽度 - 隔离带) * 路基横坡
+        路面数据(0) = z1 * 路基宽 + 中心X
+        路面数据(1) = 路面数据(3) + 路肩宽度 * 路肩横坡
     End Sub
 
     Sub 确定路中心线()
@@ -146,15 +146,13 @@ Public Class Form1
         Else
             k = xyk(1) / 2 + xyk(n5 + 1) / 2
         End If
-        Dim r, s As Decimal
+        Dim r As Decimal
         Do
             If jsff = 1 Then
                 交点法中桩坐标()
             Else
                 线元法积分计算()
             End If
-            c = c - 0
-            d = d - 0
             If w < 0 Then w = w + 2 * Math.PI
             ' Projects the survey point (x, y) onto the centreline by iteration. g is the
             ' along-line part of the offset from the current centre point, so k moves by g until
@@ -168,8 +166,6 @@ Public Class Form1
                 r = r + Math.PI
             End If
             If r > 2 * Math.PI Then r = r - 2 * Math.PI
-            s = Math.Sin(r - w + Math.PI / 2)
-            i = Math.Abs(Math.Sin(r - w + Math.PI / 2))
             g = (((y - d) ^ 2 + (x - c) ^ 2) ^ 0.5) * Math.Sin(r - w + Math.PI / 2)
             If Math.Abs(Math.Sin(r - w + Math.PI / 2)) < 0.000005 Or Math.Abs(g) < 0.0003 Then Exit Do
             ' A point beyond either end of the route takes the chainage of that end.
