@@ -254,7 +254,7 @@ CC:
                             qdfw = 2 * Math.PI - rr
                             zdfw = 2 * Math.PI - w
                         End If
-                        splineobj = ThisDrawing.ModelSpace.AddArc(Pt1, Math.Abs(Val(sdr1(nn5))), qdfw, zdfw)
+                        splineobj = ThisDrawing.ModelSpace.AddArc(Pt1, Math.Abs(sdr1(nn5)), qdfw, zdfw)
                         splineobj.layer = "设计线"
                         splineobj.Update()
 
@@ -281,7 +281,7 @@ CC:
 
                     ' Odd elements are coloured magenta so that neighbouring elements can be told
                     ' apart.
-                    If Math.IEEERemainder(nn5, 2) <> 0 Then
+                    If nn5 Mod 2 <> 0 Then
                         splineobj.color = AcColor.acMagenta
                     End If
                 Next nn5
