@@ -233,7 +233,6 @@ Public Class Form5
         g3.Dispose() : p11.Dispose() : b.Dispose() : fo.Dispose() : fmy.Dispose()
         PictureBox1.Image = image1
         图片1 = image1
-        image1 = Nothing
     End Sub
 
     Private Sub Button4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button4.Click
@@ -252,7 +251,7 @@ Public Class Form5
     End Sub
 
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
-        Dim [lib] As String
+        Dim 桩号 As String
         Dim qszh, zzzh As String
         ' The grid goes through the clipboard and is pasted at A2, below the title in A1.
         DataGridView1.SelectAll()
@@ -264,9 +263,9 @@ Public Class Form5
         If CheckBox1.Checked = False Then
             ' Turns a chainage into kilometre+metre text. For example, 43250.5 gives "43+250.5"
             ' after the prefix.
-            [lib] = Format(Val(TextBox5.Text) - 1000 * Int(Val(TextBox5.Text) / 1000), "000.###")
-            [lib] = Form2.ComboBox1.Text & Int(Val(TextBox5.Text) / 1000) & "+" & [lib]
-            myExcel.Cells(1, 1) = [lib] + TextBox10.Text + "角点坐标计算表"
+            桩号 = Format(Val(TextBox5.Text) - 1000 * Int(Val(TextBox5.Text) / 1000), "000.###")
+            桩号 = Form2.ComboBox1.Text & Int(Val(TextBox5.Text) / 1000) & "+" & 桩号
+            myExcel.Cells(1, 1) = 桩号 + TextBox10.Text + "角点坐标计算表"
         Else '批量计算
             qszh = Format(Val(TextBox1.Text) - 1000 * Int(Val(TextBox1.Text) / 1000), "000.###")
             qszh = Form2.ComboBox1.Text & Int(Val(TextBox1.Text) / 1000) & "+" & qszh
