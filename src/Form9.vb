@@ -90,7 +90,7 @@ Public Class Form9
             ' Rows are joined with CRLF. The joined text is written as a single line, so the file
             ' gets exactly one final line break.
             If i < Me.DataGridView1.RowCount - 2 Then
-                stral = stral & Chr(13) & Chr(10)
+                stral = stral & vbCrLf
             End If
 
         Next
